@@ -25,6 +25,7 @@ Partial Class FormMainB
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.ButtonAddFiles = New System.Windows.Forms.Button()
         Me.ButtonCount = New System.Windows.Forms.Button()
+        Me.ButtonPrint = New System.Windows.Forms.Button()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.TextBox6 = New System.Windows.Forms.TextBox()
@@ -64,6 +65,18 @@ Partial Class FormMainB
         Me.ButtonCount.Text = "统计页数"
         Me.ButtonCount.UseVisualStyleBackColor = False
         '
+        'ButtonPrint
+        '
+        Me.ButtonPrint.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(158, Byte), Integer), CType(CType(50, Byte), Integer))
+        Me.ButtonPrint.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.ButtonPrint.Font = New System.Drawing.Font("宋体", 10.0!)
+        Me.ButtonPrint.Location = New System.Drawing.Point(455, 92)
+        Me.ButtonPrint.Name = "ButtonPrint"
+        Me.ButtonPrint.Size = New System.Drawing.Size(93, 30)
+        Me.ButtonPrint.TabIndex = 5
+        Me.ButtonPrint.Text = "打印文件"
+        Me.ButtonPrint.UseVisualStyleBackColor = False
+        '
         'OpenFileDialog1
         '
         Me.OpenFileDialog1.Filter = "PDF文件|*.pdf"
@@ -95,6 +108,7 @@ Partial Class FormMainB
         Me.Controls.Add(Me.ListBox1)
         Me.Controls.Add(Me.ButtonAddFiles)
         Me.Controls.Add(Me.ButtonCount)
+        Me.Controls.Add(Me.ButtonPrint)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.TextBox6)
         Me.MaximizeBox = False
@@ -108,6 +122,7 @@ Partial Class FormMainB
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents ButtonAddFiles As System.Windows.Forms.Button
     Friend WithEvents ButtonCount As System.Windows.Forms.Button
+    Friend WithEvents ButtonPrint As System.Windows.Forms.Button
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents TextBox6 As System.Windows.Forms.TextBox

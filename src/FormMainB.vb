@@ -48,6 +48,10 @@ Public Class FormMainB
         FormResult.Show()
     End Sub
 
+    Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
+        FormPrint.Show()
+    End Sub
+
     '两边都在 3 mm 内为标准规格；短边相同而长边更长为加长；其余为非标
     Private Function SizeName(shortSide As Double, longSide As Double) As String
         For i = 0 To sizeNames.Length - 1

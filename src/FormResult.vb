@@ -1,4 +1,3 @@
-
 Public Class FormResult
     Private Sub FormResult_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Captions the top-left corner cell above the row-header column.
