@@ -31,7 +31,8 @@ Public Class FormMainB
                     For Each page In pdf.GetPages()
                         '点转毫米，横竖页一样按短边、长边算
                         Dim a = page.Width * 25.4 / 72, b = page.Height * 25.4 / 72
-                        Dim key = SizeName(Math.Min(a, b), Math.Max(a, b)) & vbTab & Math.Round(Math.Min(a, b)) & "×" & Math.Round(Math.Max(a, b))
+                        Dim shortSide = Math.Min(a, b), longSide = Math.Max(a, b)
+                        Dim key = SizeName(shortSide, longSide) & vbTab & Math.Round(shortSide) & "×" & Math.Round(longSide)
                         counts(key) = If(counts.ContainsKey(key), counts(key), 0) + 1
                     Next
                 End Using
@@ -41,8 +42,8 @@ Public Class FormMainB
         Next
         FormResult.DGV1.Rows.Clear()
         For Each item In counts
-            Dim sname = item.Key.Split(vbTab)(0)
-            Dim row = FormResult.DGV1.Rows.Add(sname, item.Key.Split(vbTab)(1), item.Value, GetStrFromINI("单价", sname, "", inifile), "")
+            Dim parts = item.Key.Split(vbTab)
+            Dim row = FormResult.DGV1.Rows.Add(parts(0), parts(1), item.Value, GetStrFromINI("单价", parts(0), "", inifile), "")
             FormResult.DGV1.Rows(row).HeaderCell.Value = CStr(row + 1)
         Next
         FormResult.Show()

@@ -9,7 +9,7 @@ Public Class CountTests
         For Each page In pagesMm
             builder.AddPage(page(0) * 72 / 25.4, page(1) * 72 / 25.4)
         Next
-        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
+        Dim file = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Guid.NewGuid().ToString() & ".pdf")
         IO.File.WriteAllBytes(file, builder.Build())
         Return file
     End Function
@@ -69,7 +69,7 @@ Public Class CountTests
         Dim before = ResultRows()
         Assert.Equal({"请先添加PDF文件！"}, Count())
         Assert.Equal(before, ResultRows())
-        Dim broken = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".pdf")
+        Dim broken = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Guid.NewGuid().ToString() & ".pdf")
         File.WriteAllText(broken, "no pdf")
         Dim messages = Count(broken, MakePdf({100, 100}))
         Assert.Equal({broken & " 不是可读的PDF文件，已跳过。"}, messages)
