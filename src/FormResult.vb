@@ -21,9 +21,10 @@ Public Class FormResult
         Next
         Dim pages As Integer = 0, total As Double = 0
         For Each row As DataGridViewRow In DGV1.Rows
-            row.Cells(4).Value = CInt(row.Cells(2).Value) * CDbl(row.Cells(3).Value)
-            pages += CInt(row.Cells(2).Value)
-            total += CDbl(row.Cells(4).Value)
+            Dim count = CInt(row.Cells(2).Value), price = count * CDbl(row.Cells(3).Value)
+            row.Cells(4).Value = price
+            pages += count
+            total += price
             WriteStrINI("单价", CStr(row.Cells(0).Value), CStr(row.Cells(3).Value), inifile)
         Next
         Dim sum = DGV1.Rows.Add("合计", "", pages, "", total)

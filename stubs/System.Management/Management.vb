@@ -44,9 +44,9 @@ Public Class ManagementClass
         For Each line In File.ReadLines("/proc/cpuinfo")
             If line.Trim() = "" AndAlso info.Count > 0 Then Exit For
             Dim colon = line.IndexOf(":"c)
-            If colon > 0 AndAlso Not info.ContainsKey(line.Substring(0, colon).Trim()) Then
-                info(line.Substring(0, colon).Trim()) = line.Substring(colon + 1).Trim()
-            End If
+            If colon <= 0 Then Continue For
+            Dim name = line.Substring(0, colon).Trim()
+            If Not info.ContainsKey(name) Then info(name) = line.Substring(colon + 1).Trim()
         Next
         If info.ContainsKey("flags") Then
             ' x86：EDX 为特性位，EAX 为 family/model/stepping 签名

@@ -54,10 +54,27 @@ static void leave_readable(char *s)
     *out = '\0';
 }
 
+/* 节名行 "[name]"：是否为 app 节 */
+static int is_section(char *line, const char *app)
+{
+    char *close = strchr(line, ']');
+    if (close) *close = '\0';
+    return strcasecmp(trim(line + 1), app) == 0;
+}
+
+/* "key=value" 行且键为 key：返回值的起点，否则 NULL */
+static char *value_of(char *line, const char *key)
+{
+    char *eq = strchr(line, '=');
+    if (!eq) return NULL;
+    *eq = '\0';
+    return strcasecmp(trim(line), key) == 0 ? eq + 1 : NULL;
+}
+
 /* 找到键值：把值复制进 out（最多 size-1 字节），找到返回 1 */
 static int find_value(const char *app, const char *key, char *out, size_t size, const char *path)
 {
-    char *text = read_all(path), *line, *next, *eq;
+    char *text = read_all(path), *line, *next, *value;
     int in_section = 0, found = 0;
     if (!text) return 0;
     for (line = text; line && !found; line = next) {
@@ -65,15 +82,10 @@ static int find_value(const char *app, const char *key, char *out, size_t size, 
         if (next) *next++ = '\0';
         line = trim(line);
         if (*line == '[') {
-            char *close = strchr(line, ']');
-            if (close) *close = '\0';
-            in_section = strcasecmp(trim(line + 1), app) == 0;
-        } else if (in_section && (eq = strchr(line, '=')) != NULL) {
-            *eq = '\0';
-            if (strcasecmp(trim(line), key) == 0) {
-                snprintf(out, size, "%s", trim(eq + 1));
-                found = 1;
-            }
+            in_section = is_section(line, app);
+        } else if (in_section && (value = value_of(line, key)) != NULL) {
+            snprintf(out, size, "%s", trim(value));
+            found = 1;
         }
     }
     free(text);
@@ -107,21 +119,20 @@ static long write_value(const char *app, const char *key, const char *value, con
     FILE *f = fopen(path, "wb");
     if (!f) { free(text); return 0; }
     for (line = text; line; line = next) {
-        char copy[4096], *name, *eq;
+        char copy[4096], *name;
         next = strchr(line, '\n');
         if (next) *next++ = '\0';
         else if (!*line) break;  /* 文件末尾 */
         snprintf(copy, sizeof copy, "%s", line);
         name = trim(copy);
         if (*name == '[') {
-            char *close = strchr(name, ']');
             if (in_section && !done) { fprintf(f, "%s=%s\n", key, value); done = 1; }
-            if (close) *close = '\0';
-            in_section = strcasecmp(trim(name + 1), app) == 0;
+            in_section = is_section(name, app);
             seen_section |= in_section;
-        } else if (in_section && !done && (eq = strchr(name, '=')) != NULL) {
-            *eq = '\0';
-            if (strcasecmp(trim(name), key) == 0) { fprintf(f, "%s=%s\n", key, value); done = 1; continue; }
+        } else if (in_section && !done && value_of(name, key)) {
+            fprintf(f, "%s=%s\n", key, value);
+            done = 1;
+            continue;
         }
         fprintf(f, "%s\n", line);
     }

@@ -59,9 +59,10 @@ Public Class CountTests
     <Fact>
     Public Sub SizesWithin3mmAreStandardAndLongerShortSideMatchesAreLengthened()
         Dim pdf = MakePdf({212.8, 299.8}, {213.2, 297}, {210, 280}, {420, 596.8}, {297, 423.5}, {841, 1500})
+        PDFsizeAID.My.MyProject.Forms.FormMainB.Show()
+        File.Delete(Module1.inifile)
         Assert.Empty(Count(pdf))
-        Assert.Equal({"1:A0加长|841×1500|1||", "2:A2|420×597|1||", "3:A3加长|297×424|1||", "4:A4|213×300|1||", "5:非标|210×280|1||", "6:非标|213×297|1||"},
-                     ResultRows().Select(Function(r) r.Replace("|0.5|", "||")))
+        Assert.Equal({"1:A0加长|841×1500|1||", "2:A2|420×597|1||", "3:A3加长|297×424|1||", "4:A4|213×300|1||", "5:非标|210×280|1||", "6:非标|213×297|1||"}, ResultRows())
     End Sub
 
     <Fact>
