@@ -48,14 +48,14 @@ Module Module1
             End
         End If
         ' Characters are dropped from the end until a "\" has been removed, and the "\" is then
-        ' added back. For example, "C:\a\b.pdf" gives "C:\a\".
+        ' added back. For example, "C:\a\b.pdf" gives "C:\a\"; a name with no "\" gives "".
         Do
             '从最后一个字符开始,检查是否为 “\”, 如果不是,截去最后字符。
             strTmp = Right(xcStr1, 1)
             xcStr1 = Left(xcStr1, Len(xcStr1) - 1)
-        Loop Until strTmp = "\"
+        Loop Until strTmp = "\" Or xcStr1 = ""
         '加入最后的\
-        xcStr1 = xcStr1 + "\"
+        If strTmp = "\" Then xcStr1 = xcStr1 + "\"
         '返回结果
         PathGet = xcStr1
     End Function
@@ -198,7 +198,9 @@ Module Module1
         value = value.Replace(":", String.Empty)
         value = value.Replace("‘", String.Empty)
         value = value.Replace("""", String.Empty)
-        value = value.Replace("""", String.Empty)
+        ' 中文双引号“”在 VB 的字符串里算作直引号，所以用 ChrW 写出
+        value = value.Replace(ChrW(&H201C), String.Empty)
+        value = value.Replace(ChrW(&H201D), String.Empty)
         value = value.Replace(" ", String.Empty)
         Return value
     End Function
@@ -368,10 +370,10 @@ Module Module1
     '下方的函数先不要弄，不然病毒
 
     ''' <summary>  
-    ''' DES加密字符串  
+    ''' AES加密字符串  
     ''' </summary>  
     ''' <param name="SourceStr">待加密的字符串</param>  
-    ''' <param name="myKey">密码，必须为8位</param>  
+    ''' <param name="myKey">密码，长度不限</param>  
     ''' <returns>返回加密后的字符串</returns>  
     ''' <remarks>需引用System.Security.Cryptography</remarks>  
     Public Function EncryptDes(ByVal SourceStr As String, Optional ByVal myKey As String = "", Optional ByVal myIV As String = "") As String
@@ -382,13 +384,13 @@ Module Module1
             myIV = "IV__HERE"
         End If
 
-        Dim des As New DESCryptoServiceProvider()
+        Dim des As Aes = Aes.Create()
         Dim inputByteArray As Byte() = Encoding.Default.GetBytes(SourceStr)
 
-        ' DES needs an 8-byte key and an 8-byte IV after UTF-8 encoding; any other length is
-        ' rejected by the provider.
-        des.Key = UTF8Encoding.UTF8.GetBytes(myKey)
-        des.IV = UTF8Encoding.UTF8.GetBytes(myIV)
+        ' The key text is hashed to a 256-bit AES key and the IV text to the 16-byte block size,
+        ' so texts of any length are accepted.
+        des.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
+        des.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
         Dim ms As New IO.MemoryStream()
         Dim cs As New CryptoStream(ms, des.CreateEncryptor(), CryptoStreamMode.Write)
         Dim sw As New IO.StreamWriter(cs)
@@ -403,10 +405,10 @@ Module Module1
         Return Convert.ToBase64String(ms.GetBuffer(), 0, ms.Length)
     End Function
     ''' <summary>  
-    ''' DES解密字符串  
+    ''' AES解密字符串  
     ''' </summary>  
     ''' <param name="SourceStr">待解密的字符串</param>  
-    ''' <param name="myKey">密码，必须为8位，和加密字符串时的密码相同</param>  
+    ''' <param name="myKey">密码，和加密字符串时的密码相同</param>  
     ''' <returns>返回解密后的字符串，源串为空时返回源串</returns>  
     ''' <remarks>需引用System.Security.Cryptography</remarks>  
     Public Function DecryptDes(ByVal SourceStr As String, Optional ByVal myKey As String = "", Optional ByVal myIV As String = "") As String
@@ -424,10 +426,10 @@ Module Module1
             myIV = "IV__HERE"
         End If
 
-        Dim des As New DESCryptoServiceProvider()
+        Dim des As Aes = Aes.Create()
         '把字符串放入byte数组  
-        des.Key = UTF8Encoding.UTF8.GetBytes(myKey)
-        des.IV = UTF8Encoding.UTF8.GetBytes(myIV)
+        des.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
+        des.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
 
         ' Text that is not valid Base64 throws here; a wrong key or IV fails later, while the
         ' stream is read.

@@ -38,6 +38,8 @@ Public Class Module1Tests
     Public Sub DesAndAesRoundTrip()
         Assert.Equal("报价单 123", DecryptDes(EncryptDes("报价单 123")))
         Assert.Equal("报价单 123", DecryptDes(EncryptDes("报价单 123", "12345678", "87654321"), "12345678", "87654321"))
+        ' 16 字节一组：AES，而非 8 字节一组的 DES
+        Assert.Equal(16, Convert.FromBase64String(EncryptDes("1")).Length)
         Dim secret = AESEncrypt("报价单 123", "key", "iv")
         Assert.NotEqual("报价单 123", secret)
         Assert.Equal("报价单 123", AESDecrypt(secret, "key", "iv"))
