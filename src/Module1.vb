@@ -384,15 +384,15 @@ Module Module1
             myIV = "IV__HERE"
         End If
 
-        Dim des As Aes = Aes.Create()
+        Dim aesAlg As Aes = Aes.Create()
         Dim inputByteArray As Byte() = Encoding.Default.GetBytes(SourceStr)
 
         ' The key text is hashed to a 256-bit AES key and the IV text to the 16-byte block size,
         ' so texts of any length are accepted.
-        des.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
-        des.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
+        aesAlg.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
+        aesAlg.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
         Dim ms As New IO.MemoryStream()
-        Dim cs As New CryptoStream(ms, des.CreateEncryptor(), CryptoStreamMode.Write)
+        Dim cs As New CryptoStream(ms, aesAlg.CreateEncryptor(), CryptoStreamMode.Write)
         Dim sw As New IO.StreamWriter(cs)
         sw.Write(SourceStr)
         sw.Flush()
@@ -426,17 +426,17 @@ Module Module1
             myIV = "IV__HERE"
         End If
 
-        Dim des As Aes = Aes.Create()
+        Dim aesAlg As Aes = Aes.Create()
         '把字符串放入byte数组  
-        des.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
-        des.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
+        aesAlg.Key = SHA256.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myKey))
+        aesAlg.IV = MD5.Create().ComputeHash(UTF8Encoding.UTF8.GetBytes(myIV))
 
         ' Text that is not valid Base64 throws here; a wrong key or IV fails later, while the
         ' stream is read.
-        Dim len As Byte() = Convert.FromBase64String(SourceStr)
+        Dim inputByteArray As Byte() = Convert.FromBase64String(SourceStr)
         '建立输入流  
-        Dim ms As New IO.MemoryStream(len)
-        Dim cs As New CryptoStream(ms, des.CreateDecryptor(), CryptoStreamMode.Read)
+        Dim ms As New IO.MemoryStream(inputByteArray)
+        Dim cs As New CryptoStream(ms, aesAlg.CreateDecryptor(), CryptoStreamMode.Read)
         Dim sr As New IO.StreamReader(cs)
         Return sr.ReadToEnd()
     End Function
