@@ -357,7 +357,7 @@ Module Module1
 
     Function ByteUpper(ByVal byteValue As Byte) As Byte
         Dim charValue As Char = Convert.ToChar(byteValue)
-        If (CStr(charValue) < "a") Or (CStr(charValue) > "z") Then
+        If (charValue < "a") Or (charValue > "z") Then
             Return byteValue
         Else
             ' Lower-case ASCII letters are 32 above upper-case ones, so 97 ("a") becomes 65 ("A").
@@ -494,7 +494,7 @@ Module Module1
             Throw New ArgumentNullException("sIV")
         End If
 
-        Dim PlainText As [String] = Nothing
+        Dim PlainText As String = Nothing
 
         Using _Rijndael As New RijndaelManaged()
             Using _Md5 As New MD5CryptoServiceProvider()
