@@ -92,7 +92,7 @@ Module Module1
     Public Function StrTrimX(ByVal xcStr2 As String)
         '--------------------------------
         '用于剥除路径的函数
-        '   调用格式：xxx=StrTrim（含完整路径的文件名）
+        '   调用格式：xxx=StrTrimX（含完整路径的文件名）
         '-------------------------------
         Dim lngTmp_ As Integer
 
